@@ -661,7 +661,13 @@ Module Header
     Public Declare Function BCTReleaseAPacer Lib "BCDLL32.DLL" (ByRef pBoardID As BCT_BOARD_ID) As Integer
     Public Declare Function BCTReadBlockAin Lib "BCDLL32.DLL" (ByRef pBoardID As BCT_BOARD_ID, ByRef pHandle As BCT_HANDLE, ByVal nChan As Byte, ByVal nGain As Byte, ByVal nMode As Byte, ByRef pBuffer As BCT_BUFFER, ByVal nSamples As Integer, ByVal nTime As Short) As Integer
     Public Declare Function BCTAutoCalAin Lib "BCDLL32.DLL" (ByRef pHandle As BCT_HANDLE, ByVal nGain As Byte, ByRef MeanZero As Short, ByRef MeanFsd As Short) As Integer
-    Public Declare Sub BCTErr2Txt Lib "BCDLL32.DLL" (ByVal nCode As Integer, ByRef lpanTxt As String)
+    ' Mono cannot marshal a ByRef String in a Declare, so the driver's char * buffer is a StringBuilder.
+    Private Declare Sub BCTErr2TxtBuffer Lib "BCDLL32.DLL" Alias "BCTErr2Txt" (ByVal nCode As Integer, ByVal lpanTxt As System.Text.StringBuilder)
+    Public Sub BCTErr2Txt(ByVal nCode As Integer, ByRef lpanTxt As String)
+        Dim sbTxt As New System.Text.StringBuilder(lpanTxt)
+        BCTErr2TxtBuffer(nCode, sbTxt)
+        lpanTxt = sbTxt.ToString()
+    End Sub
     Public Declare Function BCTSetWdt Lib "BCDLL32.DLL" (ByRef pHandle As BCT_HANDLE, ByRef pData As BCT_WDT_SETDATA) As Integer
     Public Declare Function BCTReadWdt Lib "BCDLL32.DLL" (ByRef pHandle As BCT_HANDLE, ByRef pData As BCT_WDT_READDATA) As Integer
     Public Declare Function BCTWatchdog Lib "BCDLL32.DLL" (ByRef pHandle As BCT_HANDLE, ByVal nAction As Short, ByRef pData As Byte) As Integer
