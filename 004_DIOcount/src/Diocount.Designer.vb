@@ -90,7 +90,7 @@ Partial Friend Class Diocount
         Me.CountVal.Location = New System.Drawing.Point(8, 8)
         Me.CountVal.Name = "CountVal"
         Me.CountVal.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.CountVal.Size = New System.Drawing.Size(377, 65)
+        Me.CountVal.Size = New System.Drawing.Size(377, 80)
         Me.CountVal.TabIndex = 0
         Me.CountVal.Text = "FFFF"
         Me.CountVal.TextAlign = System.Drawing.ContentAlignment.TopCenter

@@ -613,3 +613,123 @@ int BCTInitPCIDio(BCT_BOARD_ID *id, short dev)
 {
     DONE(init_card(id, PCI_DIO, dev), "board=%d, dev=%d", id->Handle, dev);
 }
+
+/* Port directions: A and B INPUT8, OUTPUT8, BIDI or NOCARE; C also ININ, OUTOUT, INOUT, OUTIN.
+   Only mode 0, plain I/O, is wired. Like a real 8255, a new mode clears the output latches. */
+int BCTInit8255Modes(BCT_BOARD_ID *id, short dev, short mode, short a, short b, short c)
+{
+    Board *board = board_of(id);
+    int status = !board ? BCTERR_BOARD_NOT_REQUESTED
+        : has_device(board, BCT_8255, dev) ? has_device(board, BCT_8255, dev)
+        : mode != 0 ? BCTERR_UNSUPPORTED_8255_MODE
+        : a < 0 || a > 3 ? BCTERR_UNSUPPORTED_A_DIRECTION
+        : b < 0 || b > 3 ? BCTERR_UNSUPPORTED_B_DIRECTION
+        : c < 0 || c > 7 || c == 2 ? BCTERR_UNSUPPORTED_C_DIRECTION : BCT_OK;
+    if (!status) {
+        pthread_mutex_lock(&lock);
+        board->dir[dev][0] = a;
+        board->dir[dev][1] = b;
+        board->dir[dev][2] = c;
+        memset(board->latch[dev], 0, 3);
+        pthread_mutex_unlock(&lock);
+    }
+    DONE(status, "board=%d, dev=%d, mode=%d, a=%d, b=%d, c=%d", id->Handle, dev, mode, a, b, c);
+}
+
+/* ---- Counters and the pacer ---- */
+
+/* Starts an 8254 counter counting down from FFFF, one count for each pulse on its external
+   input (BCT_EXTERN_COUNTER_INPUT1 or 2), where the plug gives a pulse every millisecond. */
+int BCTProgramCounter(BCT_HANDLE *h, uint8_t source)
+{
+    Port *p = port_of(h);
+    int clock = source & 6;
+    if (!p)
+        DONE(BCTERR_UNRECOGNISED_DEVICE, "handle=%d, source=%d", h->Handle, source);
+    if (p->type != BCT_8254)
+        DONE(BCTERR_NO_COUNTERS, "handle=%d, source=%d", h->Handle, source);
+    if (clock != 2 && clock != 6)
+        DONE(BCT_NOTIMPLEMENTED, "handle=%d, source=%d", h->Handle, source);
+    p->board->counted_from[p->port] = now_ms();
+    DONE(BCT_OK, "handle=%d, source=%d", h->Handle, source);
+}
+
+static void stop_pacer(Board *b)
+{
+    if (b->pacer_running) {
+        b->pacer_running = 0;
+        pthread_join(b->pacer, NULL);
+    }
+}
+
+/* Writes the block to its port one byte every interval ms, over and over, until stopped. */
+static void *pace(void *arg)
+{
+    Board *b = arg;
+    struct timespec interval = { b->interval / 1000, b->interval % 1000 * 1000000L };
+    for (int i = 0; b->pacer_running; i = (i + 1) % b->block_len) {
+        pthread_mutex_lock(&lock);
+        if (ports[b->pacer_port].open)
+            port_write(&ports[b->pacer_port], b->block[i], 0xFF);
+        pthread_mutex_unlock(&lock);
+        nanosleep(&interval, NULL);
+    }
+    return NULL;
+}
+
+int BCTInitPacer(BCT_BOARD_ID *id)
+{
+    Board *b = board_of(id);
+    if (!b)
+        DONE(BCTERR_BOARD_NOT_REQUESTED, "board=%d", id->Handle);
+    if (!layout[b->type - PCI_PIO][BCT_8254].devices)
+        DONE(BCTERR_NOPACERCLOCK, "board=%d", id->Handle);
+    stop_pacer(b);
+    b->pacer_init = 1;
+    b->block_len = 0;
+    DONE(BCT_OK, "board=%d", id->Handle);
+}
+
+/* Only BLOCK_REPEATED_WRITE (6) is wired. The block is copied: the caller's buffer is only
+   marshalled for this call. */
+int BCTAddPacerBlockIo(BCT_HANDLE *h, BCT_BOARD_ID *id, short operation, BCT_BUFFER *buffer1,
+                       BCT_BUFFER *buffer2, int bytes, int count)
+{
+    Board *b = board_of(id);
+    Port *p = port_of(h);
+    int status = !b ? BCTERR_BOARD_NOT_REQUESTED
+        : !b->pacer_init ? BCTERR_PACER_NOT_INITIALISED
+        : !p || p->board != b ? BCTERR_UNRECOGNISED_DEVICE
+        : operation != 6 ? BCT_NOTIMPLEMENTED
+        : bytes < 1 || bytes > buffer1->Length || bytes > 16384 ? BCTERR_INVALID_BYTECOUNT : BCT_OK;
+    if (!status) {
+        memcpy(b->block, buffer1->Buffer, bytes);
+        b->block_len = bytes;
+        b->pacer_port = (int)(p - ports);
+    }
+    DONE(status, "handle=%d, board=%d, operation=%d, bytes=%d, count=%d", h->Handle, id->Handle, operation, bytes, count);
+}
+
+int BCTStartPacer(BCT_BOARD_ID *id, int interval)
+{
+    Board *b = board_of(id);
+    int status = !b ? BCTERR_BOARD_NOT_REQUESTED
+        : !b->pacer_init || !b->block_len ? BCTERR_PACER_NOT_INITIALISED
+        : b->pacer_running ? BCTERR_PACERCLOCKINUSE
+        : interval < 1 ? BCTERR_ILLEGAL_FREQ : BCT_OK;
+    if (!status) {
+        b->interval = interval;
+        b->pacer_running = 1;
+        pthread_create(&b->pacer, NULL, pace, b);
+    }
+    DONE(status, "board=%d, interval=%d", id->Handle, interval);
+}
+
+int BCTStopPacer(BCT_BOARD_ID *id)
+{
+    Board *b = board_of(id);
+    if (!b)
+        DONE(BCTERR_BOARD_NOT_REQUESTED, "board=%d", id->Handle);
+    stop_pacer(b);
+    DONE(BCT_OK, "board=%d", id->Handle);
+}
