@@ -1,6 +1,6 @@
 ' Stand-in for the MSChart ActiveX control (AxMSChart20Lib.AxMSChart), which needs COM: a plain
 ' Windows Forms control with the members ADCtest uses. It keeps the value set at each Row and
-' draws the values as a line.
+' draws the values as a line, with the lowest and highest values of its scale at the left.
 Namespace AxMSChart20Lib
     Public Class AxMSChart
         Inherits Control
@@ -43,6 +43,8 @@ Namespace AxMSChart20Lib
                 points(i) = New PointF(CSng(i * (Width - 1) / (values.Count - 1)), CSng(4 + (Height - 9) * (high - values(i)) / (high - low)))
             Next
             e.Graphics.DrawLines(Pens.Blue, points)
+            e.Graphics.DrawString(CStr(high), Font, Brushes.Black, 2, 6)
+            e.Graphics.DrawString(CStr(low), Font, Brushes.Black, 2, Height - Font.Height - 6)
         End Sub
     End Class
 End Namespace

@@ -733,3 +733,91 @@ int BCTStopPacer(BCT_BOARD_ID *id)
     stop_pacer(b);
     DONE(BCT_OK, "board=%d", id->Handle);
 }
+
+/* ---- Analogue input and output (PCI-ADC) ---- */
+
+/* Each channel BCT_AOUT_VOLTAGE (1) or BCT_AOUT_CURRENT (2); the plug reads both the same. */
+int BCTInitAOutModes(BCT_BOARD_ID *id, short dev, short chan0, short chan1, short chan2, short chan3)
+{
+    Board *b = board_of(id);
+    short modes[] = { chan0, chan1, chan2, chan3 };
+    int status = !b ? BCTERR_BOARD_NOT_REQUESTED : has_device(b, BCT_AOUT, dev);
+    for (int i = 0; i < 4 && !status; i++)
+        if (modes[i] != 1 && modes[i] != 2)
+            status = BCTERR_INITAOUTMODES_FAILED;
+    DONE(status, "board=%d, dev=%d, modes=%d %d %d %d", id->Handle, dev, chan0, chan1, chan2, chan3);
+}
+
+int BCTAllocate(BCT_BUFFER *buffer, int length)
+{
+    if (length < 1 || length > 16384)
+        DONE(BCTERR_ALLOCATE_FAILED, "length=%d", length);
+    memset(buffer, 0, sizeof *buffer);
+    buffer->Length = length;
+    DONE(BCT_OK, "length=%d", length);
+}
+
+int BCTAcquireAPacer(BCT_BOARD_ID *id)
+{
+    Board *b = board_of(id);
+    int status = !b ? BCTERR_BOARD_NOT_REQUESTED
+        : !layout[b->type - PCI_PIO][BCT_AIN].devices ? BCTERR_NO_ANALOG_INPUTS
+        : b->pacer_acquired ? BCTERR_PACERCLOCKINUSE : BCT_OK;
+    if (!status)
+        b->pacer_acquired = 1;
+    DONE(status, "board=%d", id->Handle);
+}
+
+int BCTReleaseAPacer(BCT_BOARD_ID *id)
+{
+    Board *b = board_of(id);
+    int status = !b ? BCTERR_BOARD_NOT_REQUESTED : !b->pacer_acquired ? BCTERR_PACER_NOT_INITIALISED : BCT_OK;
+    if (!status)
+        b->pacer_acquired = 0;
+    DONE(status, "board=%d", id->Handle);
+}
+
+/* 0 for an open analogue input handle, else the status that says why not. */
+static int ain_handle(BCT_HANDLE *h, Port **p, int gain)
+{
+    *p = port_of(h);
+    return !*p ? BCTERR_UNRECOGNISED_DEVICE : (*p)->type != BCT_AIN ? BCTERR_CHANNEL_NOT_ANALOG_INPUT
+        : gain > 3 ? BCTERR_INVALID_GAIN_VALUE : BCT_OK;
+}
+
+/* Fills the buffer with samples of the channel, two bytes each, low byte first. */
+int BCTReadBlockAin(BCT_BOARD_ID *id, BCT_HANDLE *h, uint8_t chan, uint8_t gain, uint8_t mode,
+                    BCT_BUFFER *buffer, int samples, short time)
+{
+    Board *b = board_of(id);
+    Port *p;
+    int status = ain_handle(h, &p, gain);
+    if (!status)
+        status = !b || p->board != b ? BCTERR_BOARD_NOT_REQUESTED
+            : !b->pacer_acquired ? BCTERR_NOPACERCLOCK
+            : chan > 15 ? BCTERR_INVALID_CHANNEL_NUMBER
+            : samples < 1 ? BCTERR_ILLEGAL_NUM_SCANS
+            : samples * 2 > buffer->Length ? BCTERR_BUFFER_TOO_SMALL : BCT_OK;
+    for (int i = 0; i < samples && !status; i++) {
+        unsigned sample = ain_sample(b, chan, gain, mode);
+        buffer->Buffer[2 * i] = sample & 0xFF;
+        buffer->Buffer[2 * i + 1] = sample >> 8;
+    }
+    DONE(status, "board=%d, handle=%d, chan=%d, gain=%d, mode=%d, samples=%d, time=%d", id->Handle, h->Handle, chan, gain, mode, samples, time);
+}
+
+/* The means of 64 readings each of the zero and the full-scale references. */
+int BCTAutoCalAin(BCT_HANDLE *h, uint8_t gain, short *mean_zero, short *mean_fsd)
+{
+    Port *p;
+    int status = ain_handle(h, &p, gain), zero = 0, fsd = 0;
+    for (int i = 0; i < 64 && !status; i++) {
+        zero += ain_sample(p->board, p->port, gain, 2);
+        fsd += ain_sample(p->board, p->port, gain, 3);
+    }
+    if (!status) {
+        *mean_zero = (short)(zero / 64);
+        *mean_fsd = (short)(fsd / 64);
+    }
+    DONE(status, "handle=%d, gain=%d -> zero=%X, fsd=%X", h->Handle, gain, zero / 64, fsd / 64);
+}
