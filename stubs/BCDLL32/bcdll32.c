@@ -821,3 +821,75 @@ int BCTAutoCalAin(BCT_HANDLE *h, uint8_t gain, short *mean_zero, short *mean_fsd
     }
     DONE(status, "handle=%d, gain=%d -> zero=%X, fsd=%X", h->Handle, gain, zero / 64, fsd / 64);
 }
+
+/* ---- Watchdog (PCI-WDT) ---- */
+
+static Board *wdt_of(BCT_HANDLE *h, int *status)
+{
+    Port *p = port_of(h);
+    *status = !p ? BCTERR_UNRECOGNISED_DEVICE : p->type != BCT_WDT ? BCTERR_NOT_WATCHDOG : BCT_OK;
+    return p ? p->board : NULL;
+}
+
+/* A refresh or read after an armed timeout ran out: a real card would reset the PC now. */
+static void check_watchdog(Board *b)
+{
+    if (b->wd_deadline && now_ms() > b->wd_deadline) {
+        fprintf(stderr, "BCDLL32 stand-in: the watchdog fired, no refresh came within %d s (a real card would reset the PC)\n", b->wd_timeout);
+        b->wd_deadline = 0;
+    }
+}
+
+int BCTSetWdt(BCT_HANDLE *h, BCT_WDT_SETDATA *limits)
+{
+    int status;
+    Board *b = wdt_of(h, &status);
+    if (!status)
+        b->limits = *limits;
+    DONE(status, "handle=%d", h->Handle);
+}
+
+/* Nominal supplies in the scales of the card's inputs (0.016 V a count for +3.3 V, 0.0268 for
+   +5 V, 0.064 for +12 V and the size of -12 V) and a room temperature in degrees C. The
+   interrupt status bits tell the readings above their high limits or below their low ones. */
+int BCTReadWdt(BCT_HANDLE *h, BCT_WDT_READDATA *data)
+{
+    int status;
+    Board *b = wdt_of(h, &status);
+    if (status)
+        DONE(status, "handle=%d", h->Handle);
+    check_watchdog(b);
+    memset(data, 0, sizeof *data);
+    data->IN0_3_3V = (uint8_t)(3.3 / 0.016 + 0.5);
+    data->IN1_5V = (uint8_t)(5 / 0.0268 + 0.5);
+    data->IN2_12V = (uint8_t)(12 / 0.064 + 0.5);
+    data->IN5_Minus12V = (uint8_t)(12 / 0.064 + 0.5);
+    data->Temperature = 22;
+    const uint8_t *limit = &b->limits.IN0_High_3_3V, *in = &data->IN0_3_3V;
+    for (int i = 0; i < 7; i++)
+        if (in[i] > limit[2 * i] || in[i] < limit[2 * i + 1])
+            *(i < 4 ? &data->InterruptStatus1 : &data->InterruptStatus2) |= 1 << (i < 4 ? i : i - 4);
+    if (data->Temperature > b->limits.OverTempHigh)
+        data->InterruptStatus1 |= 1 << 4;
+    DONE(status, "handle=%d -> %d %d %d %d, %d C, status %X %X", h->Handle, data->IN0_3_3V, data->IN1_5V,
+         data->IN2_12V, data->IN5_Minus12V, data->Temperature, data->InterruptStatus1, data->InterruptStatus2);
+}
+
+/* Action 0 sets the timeout in seconds and arms it (0 turns the watchdog off), 1 refreshes it,
+   2 sets the mask of what may reset the PC, which the stand-in cannot do. */
+int BCTWatchdog(BCT_HANDLE *h, short action, uint8_t *data)
+{
+    int status;
+    Board *b = wdt_of(h, &status);
+    if (!status && action == 0) {
+        b->wd_timeout = *data;
+        b->wd_deadline = *data ? now_ms() + *data * 1000.0 : 0;
+    } else if (!status && action == 1) {
+        check_watchdog(b);
+        if (b->wd_timeout)
+            b->wd_deadline = now_ms() + b->wd_timeout * 1000.0;
+    } else if (!status && action != 2) {
+        status = BCTERR_INVALID_WDT_OPERATION;
+    }
+    DONE(status, "handle=%d, action=%d, data=%d", h->Handle, action, *data);
+}
