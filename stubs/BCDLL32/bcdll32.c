@@ -278,10 +278,14 @@ static int board_list(int types[], int serials[], int max)
     if (!s)
         s = "17:1701,18:1801,19:1901,20:2001,21:2101";
     while (n < max && *s) {
-        types[n] = (int)strtol(s, &end, 10);
+        int type = (int)strtol(s, &end, 10);
         if (*end != ':')
             break;
-        serials[n++] = (int)strtol(end + 1, &end, 16);
+        int serial = (int)strtol(end + 1, &end, 16);
+        if (type >= PCI_PIO && type <= PCI_RLY) {     /* the PCI cards are all the driver finds */
+            types[n] = type;
+            serials[n++] = serial;
+        }
         if (*end != ',')
             break;
         s = end + 1;
@@ -455,10 +459,8 @@ int BCTGetBoardId(BCT_BOARD_ID *id, short type, short index)
             memset(id, 0, sizeof *id);
             id->Handle = (int)(b - boards) + 1;
             id->SerialNo = serials[i];
-            if (type >= PCI_PIO && type <= PCI_RLY) {
-                strcpy(id->DevName, names[type - PCI_PIO]);
-                id->DeviceType = 41 + type - PCI_PIO;
-            }
+            strcpy(id->DevName, names[type - PCI_PIO]);
+            id->DeviceType = 41 + type - PCI_PIO;
             id->Index = index;
             DONE(BCT_OK, "type=%d, index=%d", type, index);
         }
