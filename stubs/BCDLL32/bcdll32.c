@@ -348,17 +348,12 @@ static unsigned wired_8255(const Board *b, int dev, int port)
     return 0;
 }
 
-static int random_lsb(void)
-{
-    return rand() % 3 - 1;
-}
-
 /* One 12-bit conversion: mode 2 reads the zero reference, 3 the full-scale reference. */
 static unsigned ain_sample(const Board *b, int chan, int gain, int mode)
 {
     static const int gains[] = { 1, 10, 100, 1000 };
     int code = mode == 2 ? 0x800 : mode == 3 ? 0xFFF : 0x800 + ((chan == 0 ? b->aout[0] : 0x800) - 0x800) * gains[gain];
-    code += random_lsb();
+    code += rand() % 3 - 1;     /* a count of noise either way */
     return code < 0 ? 0 : code > 0xFFF ? 0xFFF : code;
 }
 
@@ -621,12 +616,12 @@ int BCTInitPCIDio(BCT_BOARD_ID *id, short dev)
 int BCTInit8255Modes(BCT_BOARD_ID *id, short dev, short mode, short a, short b, short c)
 {
     Board *board = board_of(id);
-    int status = !board ? BCTERR_BOARD_NOT_REQUESTED
-        : has_device(board, BCT_8255, dev) ? has_device(board, BCT_8255, dev)
-        : mode != 0 ? BCTERR_UNSUPPORTED_8255_MODE
-        : a < 0 || a > 3 ? BCTERR_UNSUPPORTED_A_DIRECTION
-        : b < 0 || b > 3 ? BCTERR_UNSUPPORTED_B_DIRECTION
-        : c < 0 || c > 7 || c == 2 ? BCTERR_UNSUPPORTED_C_DIRECTION : BCT_OK;
+    int status = !board ? BCTERR_BOARD_NOT_REQUESTED : has_device(board, BCT_8255, dev);
+    if (!status)
+        status = mode != 0 ? BCTERR_UNSUPPORTED_8255_MODE
+            : a < 0 || a > 3 ? BCTERR_UNSUPPORTED_A_DIRECTION
+            : b < 0 || b > 3 ? BCTERR_UNSUPPORTED_B_DIRECTION
+            : c < 0 || c > 7 || c == 2 ? BCTERR_UNSUPPORTED_C_DIRECTION : BCT_OK;
     if (!status) {
         pthread_mutex_lock(&lock);
         board->dir[dev][0] = a;
