@@ -293,6 +293,15 @@ static int board_list(int types[], int serials[], int max)
     return n;
 }
 
+/* A board's index counts the boards of its type before it in the list, from 0. */
+static short index_in_type(const int types[], int n)
+{
+    short index = 0;
+    for (int i = 0; i < n; i++)
+        index += types[i] == types[n];
+    return index;
+}
+
 /* The state of a card, kept for as long as the library is loaded. */
 static Board *board_state(int type, int serial)
 {
@@ -477,9 +486,7 @@ int BCTFindBoardNo(int serial, short *type, short *index)
     for (int i = 0; i < n; i++)
         if (serials[i] == serial) {
             *type = (short)types[i];
-            *index = 0;
-            for (int j = 0; j < i; j++)
-                *index += types[j] == types[i];
+            *index = index_in_type(types, i);
             DONE(BCT_OK, "serial=%X -> type=%d, index=%d", serial, *type, *index);
         }
     DONE(BCTERR_INVALID_SERIALNO, "serial=%X", serial);
@@ -492,9 +499,7 @@ int BCTEnumerateBoards(short n, short *type, short *index, int *serial)
         DONE(BCTERR_PCI_BOARD_NOT_FOUND, "n=%d", n);
     *type = (short)types[n];
     *serial = serials[n];
-    *index = 0;
-    for (int j = 0; j < n; j++)
-        *index += types[j] == types[n];
+    *index = index_in_type(types, n);
     DONE(BCT_OK, "n=%d -> type=%d, index=%d, serial=%X", n, *type, *index, *serial);
 }
 
