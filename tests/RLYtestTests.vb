@@ -10,6 +10,11 @@ Public Class RLYtestTests
                 form.buttonRead.PerformClick()
                 Assert.AreEqual(value, form.InpVal.Text)
             Next
+            form.OutVal.Text = "Z"
+            form.buttonWrite.PerformClick()
+            form.buttonRead.PerformClick()
+            StringAssert.Contains("Output value is not hex: Z", form.Status.Text)
+            Assert.AreEqual("3C", form.InpVal.Text)
             form.Close()
         End Using
         Using form = Open(Of RLYtest.rlytest)()

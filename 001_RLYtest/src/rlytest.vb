@@ -150,13 +150,20 @@ Friend Class rlytest
 	End Sub
 	
 	Private Sub buttonWrite_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles buttonWrite.Click
+		Dim bOutVal As Byte
 		
 		szErrorText = Space(120) 'set aside
 		
 		OutputMessage("About to write to output port")
-		' OutVal holds at most two hex digits, so the value always fits a byte. For example, "A5"
-		' becomes &HA5 = 165.
-		nStatus = BCTWritePort(nPciRLYoutHandle, CByte(System.UInt16.Parse(CStr(Int("&H" & OutVal.Text)))))
+		' OutVal holds at most two hex digits, so a hex value always fits a byte. For example, "A5"
+		' becomes &HA5 = 165. Empty or non-hex text is reported, and nothing is written.
+		Try
+			bOutVal = CByte(System.UInt16.Parse(CStr(Int("&H" & OutVal.Text))))
+		Catch
+			OutputMessage("Output value is not hex: " & OutVal.Text)
+			Exit Sub
+		End Try
+		nStatus = BCTWritePort(nPciRLYoutHandle, bOutVal)
 		If nStatus = 94 Then
 			nStatus = BCTWait(nPciRLYoutHandle, -1) 'Wait for exit out of overlapped state (asynchronous)
 		End If
