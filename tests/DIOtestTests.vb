@@ -8,6 +8,13 @@ Public Class DIOtestTests
             form.buttonWrite.PerformClick()
             form.buttonRead.PerformClick()
             Assert.AreEqual("1A2B", form.InpVal.Text)
+            For Each value In {"", "12345"}
+                form.OutVal.Text = value
+                form.buttonWrite.PerformClick()
+                StringAssert.StartsWith("Output value is not 16-bit hex: " & value, form.Status.Text)
+            Next
+            form.buttonRead.PerformClick()
+            Assert.AreEqual("1A2B", form.InpVal.Text)
             form.Close()
         End Using
         Using form = Open(Of DIOtest.diotest)()

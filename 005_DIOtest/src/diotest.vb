@@ -125,13 +125,20 @@ Friend Class diotest
 	End Sub
 
 	Private Sub buttonWrite_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles buttonWrite.Click
+		Dim nOutVal As UShort
 
         szErrorText = Space(120)
 
 		OutputMessage("About to write to output port")
-        ' The "&H" prefix makes OutVal's text read as hex, so "1A" writes 26. Empty or non-hex
-        ' text makes the conversion throw.
-        nStatus = BCTWritePort16(nPciDioHandle, UShort.Parse(CStr(Int("&H" & OutVal.Text))))
+        ' The "&H" prefix makes OutVal's text read as hex, so "1A" writes 26. Text that is empty,
+        ' not hex or above FFFF is reported, and nothing is written.
+        Try
+            nOutVal = UShort.Parse(CStr(Int("&H" & OutVal.Text)))
+        Catch
+            OutputMessage("Output value is not 16-bit hex: " & OutVal.Text)
+            Exit Sub
+        End Try
+        nStatus = BCTWritePort16(nPciDioHandle, nOutVal)
         If nStatus = 94 Then
             nStatus = BCTWait(nPciDioHandle, -1)
         End If
