@@ -10,6 +10,11 @@ Public Class PiotestTests
             form.OutVal.Text = "01"
             form.SetPio.PerformClick()
             Assert.AreEqual("1", form.InVal.Text)
+            For Each value In {"100", "FFFF"}
+                form.OutVal.Text = value
+                form.SetPio.PerformClick()
+                StringAssert.StartsWith("Port A value is not one byte: " & value, form.Status.Text)
+            Next
             form.Close()
         End Using
     End Sub

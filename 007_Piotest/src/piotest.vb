@@ -212,13 +212,21 @@ Friend Class piotest
 	
 	Private Sub SetPio_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SetPio.Click
 		Dim nBuffer As Byte ' Return value from read
+		Dim nOutVal As Byte ' Value to write
 
 		szErrorText = Space(120)
 		' Write a value to PIO0 port A
 		OutputMessage("Writing to PIO 0 port A")
-		' Val reads the text as hex, so "7F" writes 127. Text above FF makes CByte throw an
-		' OverflowException.
-		nStatus = BCTWritePort(nPciPio0PortAHandle, CByte(Val("&H" & OutVal.Text)))
+		' Val reads the text as hex, so "7F" writes 127. Text above FF, or a four-digit value from
+		' 8000 that Val gives as negative, does not fit a byte: it is reported, and nothing is
+		' written or read.
+		Try
+			nOutVal = CByte(Val("&H" & OutVal.Text))
+		Catch
+			OutputMessage("Port A value is not one byte: " & OutVal.Text)
+			Exit Sub
+		End Try
+		nStatus = BCTWritePort(nPciPio0PortAHandle, nOutVal)
 		If nStatus = 94 Then
 			nStatus = BCTWait(nPciPio0PortAHandle, -1)
 		End If
