@@ -21,6 +21,9 @@ Public Class WDtestTests
                     form.RefreshRate.Text = "2"
                     form.EnableWDT.PerformClick()
                     Pump(6500)
+                    form.RefreshRate.Text = "2.5" ' the watchdog takes whole seconds: 2
+                    form.EnableWDT.PerformClick()
+                    Pump(2600)
                     form.RefreshRate.Text = "1"
                     form.EnableWDT.PerformClick()
                     form.DisableWDT.PerformClick()

@@ -138,9 +138,10 @@ Friend Class wdtest
             BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTWatchdog returned: " & szErrorText)
         End If
-        ' Fire 50 ms before each refresh period ends. For "2": 2 * 1000 - 50 = 1950 ms.
-        ' Timer.Interval rejects values below 1, so the period must be above 0.05 s.
-        ResetWDT.Interval = CInt((Val(RefreshRate.Text) * 1000) - 50)
+        ' Fire 50 ms before each refresh period ends, of the whole seconds the watchdog was set
+        ' to. For "2", and for "2.5", which CByte rounds to 2: 2 * 1000 - 50 = 1950 ms.
+        ' Timer.Interval rejects values below 1, so the period must round to 1 s or more.
+        ResetWDT.Interval = CInt((CByte(Val(RefreshRate.Text)) * 1000) - 50)
         ResetWDT.Enabled = True
         ReadWDT.Enabled = True
     End Sub
