@@ -60,8 +60,13 @@ Friend Class ErrCodeForm
         ' Code 0 leaves Message unchanged, so the text box then shows these 120 blanks.
         Message = Space(120) 'String to hold the message
         ' Val reads only the leading number, so "12abc" gives 12 and "abc" gives 0. CShort rounds
-        ' "2.6" to 3 and throws OverflowException above 32767 or below -32768.
-        BcErrCode = CShort(Val(ErrCodeNum.Text))
+        ' "2.6" to 3. A number above 32767 or below -32768 is no code, so it takes -1, which gives
+        ' the unknown-code text.
+        Try
+            BcErrCode = CShort(Val(ErrCodeNum.Text))
+        Catch
+            BcErrCode = -1
+        End Try
 
         ' The result is ignored because it is always 0.
         BCTErr2Txt(BcErrCode, Message)
