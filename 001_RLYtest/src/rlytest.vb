@@ -132,13 +132,13 @@ Friend Class rlytest
 		
 		OutputMessage("About to read from input port")
 		nStatus = BCTReadPort16(nPciRLYinHandle, Val) 'Do the read
-		' A status of 94 means the read is still in the overlapped state. Waiting with -1 blocks
+		' BCT_IO_PENDING means the read is still in the overlapped state. Waiting INFINITE blocks
 		' until it finishes.
-		If nStatus = 94 Then
-			nStatus = BCTWait(nPciRLYinHandle, -1) 'Wait for exit out of overlapped state (asynchronous)
+		If nStatus = BCT_IO_PENDING Then
+			nStatus = BCTWait(nPciRLYinHandle, INFINITE) 'Wait for exit out of overlapped state (asynchronous)
 		End If
-		' A 94 is shown as a normal read, with no error text.
-		If nStatus <> 0 And nStatus <> 94 Then
+		' BCT_IO_PENDING is shown as a normal read, with no error text.
+		If nStatus <> 0 And nStatus <> BCT_IO_PENDING Then
 			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTReadPort16: " & szErrorText)
 		Else
@@ -164,10 +164,10 @@ Friend Class rlytest
 			Exit Sub
 		End Try
 		nStatus = BCTWritePort(nPciRLYoutHandle, bOutVal)
-		If nStatus = 94 Then
-			nStatus = BCTWait(nPciRLYoutHandle, -1) 'Wait for exit out of overlapped state (asynchronous)
+		If nStatus = BCT_IO_PENDING Then
+			nStatus = BCTWait(nPciRLYoutHandle, INFINITE) 'Wait for exit out of overlapped state (asynchronous)
 		End If
-		If nStatus <> 0 And nStatus <> 94 Then
+		If nStatus <> 0 And nStatus <> BCT_IO_PENDING Then
 			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTWritePort8: " & szErrorText)
 		End If

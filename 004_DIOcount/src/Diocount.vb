@@ -115,14 +115,14 @@ Partial Friend Class Diocount
 		'Allow other processes to run so that they can finish. When BCTWait
 		'returns without a "Still Busy" condition we know that the command has
 		'completed
-		If nStatus = 94 Then
+		If nStatus = BCT_IO_PENDING Then
 			' After the wait, nStatus holds BCTWait's result, so a wait failure is reported below
-			' under the BCTReadPort16 label. Status 94 still counts as success.
-			nStatus = BCTWait(nPciDioHandle, -1)
+			' under the BCTReadPort16 label. BCT_IO_PENDING still counts as success.
+			nStatus = BCTWait(nPciDioHandle, INFINITE)
 		End If
 		
 		'Check for errors
-		If Not (nStatus = 0) And Not (nStatus = 94) Then
+		If Not (nStatus = 0) And Not (nStatus = BCT_IO_PENDING) Then
 			BCTErr2Txt((nStatus), szErrorText)
 			OutputMessage("BCTReadPort16 returned: " & szErrorText)
 		Else 
@@ -145,12 +145,12 @@ Partial Friend Class Diocount
 		'We need to set the counter/timer to count.
 		nStatus = BCTProgramCounter(nPciDioHandle, 2)
 		'If it returns "Still Busy" then wait until it's no longer.
-		If nStatus = 94 Then
-			nStatus = BCTWait(nPciDioHandle, -1)
+		If nStatus = BCT_IO_PENDING Then
+			nStatus = BCTWait(nPciDioHandle, INFINITE)
 		End If
 		
 		'If it returns a problem code then display the error.
-		If Not (nStatus = 0) And Not (nStatus = 94) Then
+		If Not (nStatus = 0) And Not (nStatus = BCT_IO_PENDING) Then
 			BCTErr2Txt((nStatus), szErrorText)
 			OutputMessage("BCTProgramCounter returned: " & szErrorText)
 		End If

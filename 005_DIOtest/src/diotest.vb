@@ -107,13 +107,13 @@ Friend Class diotest
 
 		OutputMessage("About to read from input port")
         nStatus = BCTReadPort16(nPciDioHandle, nData)
-        ' A status of 94 is followed by BCTWait on the same handle, and a 94 is still not reported
+        ' BCT_IO_PENDING is followed by BCTWait on the same handle, and is still not reported
         ' as an error, so the read value is shown.
-        If nStatus = 94 Then
-            nStatus = BCTWait(nPciDioHandle, -1)
+        If nStatus = BCT_IO_PENDING Then
+            nStatus = BCTWait(nPciDioHandle, INFINITE)
         End If
 
-		If (nStatus <> 0) And (nStatus <> 94) Then
+		If (nStatus <> 0) And (nStatus <> BCT_IO_PENDING) Then
 			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTReadPort16: " & szErrorText)
 		Else
@@ -139,12 +139,12 @@ Friend Class diotest
             Exit Sub
         End Try
         nStatus = BCTWritePort16(nPciDioHandle, nOutVal)
-        If nStatus = 94 Then
-            nStatus = BCTWait(nPciDioHandle, -1)
+        If nStatus = BCT_IO_PENDING Then
+            nStatus = BCTWait(nPciDioHandle, INFINITE)
         End If
 
 
-		If (nStatus <> 0) And (nStatus <> 94) Then
+		If (nStatus <> 0) And (nStatus <> BCT_IO_PENDING) Then
 			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTWritePort16: " & szErrorText)
 		End If

@@ -77,14 +77,14 @@ Partial Friend Class adctest
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
 		nStatus = Header.BCTAutoCalAin(nPciAdcAnalInHandle, &H0, nMZero, nMFSD)
-		' Status 94 is not an error here; it is followed by BCTWait on the same handle, whose
+		' BCT_IO_PENDING is not an error here; it is followed by BCTWait on the same handle, whose
 		' result replaces nStatus.
-		If nStatus = 94 Then
-			nStatus = Header.BCTWait(nPciAdcAnalInHandle, -1)
+		If nStatus = Header.BCT_IO_PENDING Then
+			nStatus = Header.BCTWait(nPciAdcAnalInHandle, Header.INFINITE)
 		End If
-		' Only statuses other than 0 and 94 are reported, and the means are shown only when
-		' neither is reported.
-		If nStatus <> 0 And nStatus <> 94 Then
+		' Only statuses other than 0 and BCT_IO_PENDING are reported, and the means are shown only
+		' when neither is reported.
+		If nStatus <> 0 And nStatus <> Header.BCT_IO_PENDING Then
 			Header.BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTAutoCalAin returned: " & szErrorText)
 		Else
@@ -200,10 +200,10 @@ Partial Friend Class adctest
 		End If
 		' The 500 here must match the 1000-byte buffer and the loop bound of 998 below.
 		nStatus = Header.BCTReadBlockAin(pPciAdcBoardId, nPciAdcAnalInHandle, &H0, &H0, &H0, pBuffer, 500, 10000)
-		If nStatus = 94 Then
-			nStatus = Header.BCTWait(nPciAdcAnalInHandle, -1)
+		If nStatus = Header.BCT_IO_PENDING Then
+			nStatus = Header.BCTWait(nPciAdcAnalInHandle, Header.INFINITE)
 		End If
-		If nStatus <> 0 And nStatus <> 94 Then
+		If nStatus <> 0 And nStatus <> Header.BCT_IO_PENDING Then
 			Header.BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTReadBlockAin returned: " & szErrorText)
 		End If
@@ -252,10 +252,10 @@ Partial Friend Class adctest
 
         OutputMessage("Writing to 8255 port A")
         nStatus = Header.BCTWritePort(nPciAdcPortAHandle, bPortAData)
-        If nStatus = 94 Then
-            nStatus = Header.BCTWait(nPciAdcPortAHandle, -1)
+        If nStatus = Header.BCT_IO_PENDING Then
+            nStatus = Header.BCTWait(nPciAdcPortAHandle, Header.INFINITE)
         End If
-        If nStatus <> 0 And nStatus <> 94 Then
+        If nStatus <> 0 And nStatus <> Header.BCT_IO_PENDING Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTWritePort returned: " & szErrorText)
         End If
@@ -265,10 +265,10 @@ Partial Friend Class adctest
 
         OutputMessage("Reading back 8255 port B")
         nStatus = Header.BCTReadPort(nPciAdcPortBHandle, bPortBData)
-        If nStatus = 94 Then
-            nStatus = Header.BCTWait(nPciAdcPortBHandle, -1)
+        If nStatus = Header.BCT_IO_PENDING Then
+            nStatus = Header.BCTWait(nPciAdcPortBHandle, Header.INFINITE)
         End If
-        If nStatus <> 0 And nStatus <> 94 Then
+        If nStatus <> 0 And nStatus <> Header.BCT_IO_PENDING Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTReadPort returned: " & szErrorText)
         Else
@@ -298,20 +298,20 @@ Partial Friend Class adctest
 
         OutputMessage("Writing to 8255 port C upper nibble")
         nStatus = Header.BCTWritePort(nPciAdcPortCHandle, bPortData)
-        If nStatus = 94 Then
-            nStatus = Header.BCTWait(nPciAdcPortCHandle, -1)
+        If nStatus = Header.BCT_IO_PENDING Then
+            nStatus = Header.BCTWait(nPciAdcPortCHandle, Header.INFINITE)
         End If
-        If nStatus <> 0 And nStatus <> 94 Then
+        If nStatus <> 0 And nStatus <> Header.BCT_IO_PENDING Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTWritePort returned: " & szErrorText)
         End If
 
         OutputMessage("Reading back 8255 port C lower nibble")
         nStatus = Header.BCTReadPort(nPciAdcPortCHandle, bPortData)
-        If nStatus = 94 Then
-            nStatus = Header.BCTWait(nPciAdcPortCHandle, -1)
+        If nStatus = Header.BCT_IO_PENDING Then
+            nStatus = Header.BCTWait(nPciAdcPortCHandle, Header.INFINITE)
         End If
-        If nStatus <> 0 And nStatus <> 94 Then
+        If nStatus <> 0 And nStatus <> Header.BCT_IO_PENDING Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTReadPort returned: " & szErrorText)
         Else
@@ -347,10 +347,10 @@ Partial Friend Class adctest
         ' The value goes through text and UInt16.Parse, so it must not be negative or Parse
         ' throws.
         nStatus = Header.BCTWritePort16(nPciAdcAnalOutHandle, UInt16.Parse(nVoltsValue))
-        If nStatus = 94 Then
-            nStatus = Header.BCTWait(nPciAdcAnalOutHandle, -1)
+        If nStatus = Header.BCT_IO_PENDING Then
+            nStatus = Header.BCTWait(nPciAdcAnalOutHandle, Header.INFINITE)
         End If
-        If nStatus <> 0 And nStatus <> 94 Then
+        If nStatus <> 0 And nStatus <> Header.BCT_IO_PENDING Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTWritePort16 returned: " & szErrorText)
         End If

@@ -196,13 +196,13 @@ Friend Class piotest
 		szErrorText = Space(120)
 		' Read port C periodically
 		nStatus = BCTReadPort(nPciPio0PortCHandle, nBuffer)
-		' A status of 94 from the read is followed by an unbounded wait on the same handle (-1),
-		' and 94 is not logged as an error.
-		If nStatus = 94 Then
-			nStatus = BCTWait(nPciPio0PortCHandle, -1)
+		' BCT_IO_PENDING from the read is followed by an unbounded wait on the same handle
+		' (INFINITE), and is not logged as an error.
+		If nStatus = BCT_IO_PENDING Then
+			nStatus = BCTWait(nPciPio0PortCHandle, INFINITE)
 		End If
-		' Both 0 and 94 count as success here, so nBuffer is shown in hex either way.
-		If nStatus <> 0 And nStatus <> 94 Then
+		' Both 0 and BCT_IO_PENDING count as success here, so nBuffer is shown in hex either way.
+		If nStatus <> 0 And nStatus <> BCT_IO_PENDING Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTReadPort returned: " & szErrorText)
 		Else
@@ -227,10 +227,10 @@ Friend Class piotest
 			Exit Sub
 		End Try
 		nStatus = BCTWritePort(nPciPio0PortAHandle, nOutVal)
-		If nStatus = 94 Then
-			nStatus = BCTWait(nPciPio0PortAHandle, -1)
+		If nStatus = BCT_IO_PENDING Then
+			nStatus = BCTWait(nPciPio0PortAHandle, INFINITE)
 		End If
-		If nStatus <> 0 And nStatus <> 94 Then
+		If nStatus <> 0 And nStatus <> BCT_IO_PENDING Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTWritePort returned: " & szErrorText)
 		End If
@@ -238,10 +238,10 @@ Friend Class piotest
 		' Read a value from PIO 0 port B
 		OutputMessage("Reading back PIO 0 port B")
 		nStatus = BCTReadPort(nPciPio0PortBHandle, nBuffer)
-		If nStatus = 94 Then
-			nStatus = BCTWait(nPciPio0PortBHandle, -1)
+		If nStatus = BCT_IO_PENDING Then
+			nStatus = BCTWait(nPciPio0PortBHandle, INFINITE)
 		End If
-		If nStatus <> 0 And nStatus <> 94 Then
+		If nStatus <> 0 And nStatus <> BCT_IO_PENDING Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTReadPort returned: " & szErrorText)
 		Else
@@ -262,7 +262,7 @@ Friend Class piotest
 		' The count of 256 matches pPioBuffer.Length set in Load and fits in the 16384-byte array.
 		' On failure the pacer is stopped, but the start below still runs.
 		nStatus = BCTAddPacerBlockIo(nPciPio1PortAHandle, pPciPioBoardId, 6, pPioBuffer, pPioBuffer, 256, 0)
-		If nStatus <> 0 And nStatus <> 94 Then
+		If nStatus <> 0 And nStatus <> BCT_IO_PENDING Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTAddPacerBlockIo returned: " & szErrorText)
 			nStatus = BCTStopPacer(pPciPioBoardId)

@@ -63,8 +63,8 @@ Friend Class wdtest
         szErrorText = Space(120)
         OutputMessage("About to disable the WDT using BCTWatchdog")
         nStatus = BCTWatchdog(nPciWdtHandle, 0, 0)
-        If nStatus = 94 Then
-            nStatus = BCTWait(nPciWdtHandle, -1)
+        If nStatus = BCT_IO_PENDING Then
+            nStatus = BCTWait(nPciWdtHandle, INFINITE)
         End If
         If nStatus <> 0 Then
             BCTErr2Txt(nStatus, szErrorText)
@@ -111,30 +111,30 @@ Friend Class wdtest
 
         OutputMessage("About to set the parameters for the watchdog")
         nStatus = BCTSetWdt(nPciWdtHandle, setdata)
-        ' When status 94 comes back, BCTWait's status replaces it on the same handle.
-        If nStatus = 94 Then
-            nStatus = BCTWait(nPciWdtHandle, -1)
+        ' When BCT_IO_PENDING comes back, BCTWait's status replaces it on the same handle.
+        If nStatus = BCT_IO_PENDING Then
+            nStatus = BCTWait(nPciWdtHandle, INFINITE)
         End If
-        ' A 94 left after waiting is not reported here.
-        If nStatus <> 0 And nStatus <> 94 Then
+        ' A BCT_IO_PENDING left after waiting is not reported here.
+        If nStatus <> 0 And nStatus <> BCT_IO_PENDING Then
             BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTSetWdt returned: " & szErrorText)
         End If
 
         nStatus = BCTWatchdog(nPciWdtHandle, 2, 8)
-        If nStatus = 94 Then
-            nStatus = BCTWait(nPciWdtHandle, -1)
+        If nStatus = BCT_IO_PENDING Then
+            nStatus = BCTWait(nPciWdtHandle, INFINITE)
         End If
-        If nStatus <> 0 And nStatus <> 94 Then
+        If nStatus <> 0 And nStatus <> BCT_IO_PENDING Then
             BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTWatchdog returned: " & szErrorText)
         End If
         ' The period must round into 0 to 255, or CByte throws.
         nStatus = BCTWatchdog(nPciWdtHandle, 0, CByte(Val(RefreshRate.Text)))
-        If nStatus = 94 Then
-            nStatus = BCTWait(nPciWdtHandle, -1)
+        If nStatus = BCT_IO_PENDING Then
+            nStatus = BCTWait(nPciWdtHandle, INFINITE)
         End If
-        If nStatus <> 0 And nStatus <> 94 Then
+        If nStatus <> 0 And nStatus <> BCT_IO_PENDING Then
             BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTWatchdog returned: " & szErrorText)
         End If
@@ -180,8 +180,8 @@ Friend Class wdtest
         Dim readdata As BCT_WDT_READDATA
         szErrorText = Space(120)
         nStatus = BCTReadWdt(nPciWdtHandle, readdata)
-        If nStatus = 94 Then
-            nStatus = BCTWait(nPciWdtHandle, -1)
+        If nStatus = BCT_IO_PENDING Then
+            nStatus = BCTWait(nPciWdtHandle, INFINITE)
         End If
         If nStatus <> 0 Then
             BCTErr2Txt(nStatus, szErrorText)
@@ -199,8 +199,8 @@ Friend Class wdtest
     Private Sub ResetWDT_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ResetWDT.Tick
         szErrorText = Space(120)
         nStatus = BCTWatchdog(nPciWdtHandle, 1, CByte(Val(RefreshRate.Text)))
-        If nStatus = 94 Then
-            nStatus = BCTWait(nPciWdtHandle, -1)
+        If nStatus = BCT_IO_PENDING Then
+            nStatus = BCTWait(nPciWdtHandle, INFINITE)
         End If
         If nStatus <> 0 Then
             BCTErr2Txt(nStatus, szErrorText)
