@@ -87,7 +87,7 @@ Friend Class rlytest
 		End If
 		
 		OutputMessage("Setting up the board ID structure")
-		nStatus = BCTGetBoardId(pPciRLYBoardId, 21, 0) '0 signifies first card found, must give a BCT_BOARD_ID structure
+		nStatus = BCTGetBoardId(pPciRLYBoardId, PCI_RLY, 0) '0 signifies first card found, must give a BCT_BOARD_ID structure
 		If nStatus <> 0 Then
 			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTGetBoardId returned: " & szErrorText)

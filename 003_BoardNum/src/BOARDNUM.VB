@@ -75,23 +75,23 @@ Friend Class BoardNum
             OutputMessage("BCTFindBoardNo returned: " & szErrorText)
             BoardIndex.Text = ""
         Else
-            If (BoardNum = 17) Then
+            If (BoardNum = PCI_PIO) Then
                 szText = "PCI-PIO"
             End If
 
-            If (BoardNum = 18) Then
+            If (BoardNum = PCI_DIO) Then
                 szText = "PCI-DIO"
             End If
 
-            If (BoardNum = 19) Then
+            If (BoardNum = PCI_ADC) Then
                 szText = "PCI-ADC"
             End If
 
-            If (BoardNum = 20) Then
+            If (BoardNum = PCI_WDT) Then
                 szText = "PCI-WDT"
             End If
 
-            If (BoardNum = 21) Then
+            If (BoardNum = PCI_RLY) Then
                 szText = "PCI-RLY"
             End If
 
@@ -126,23 +126,23 @@ Friend Class BoardNum
             nStatus = BCTEnumerateBoards(CurBoard, BoardNum, brdIndex, SerNo)
             If nStatus = 0 Then
                 szText = "Board " & Str(CurBoard) & " "
-                If (BoardNum = 17) Then
+                If (BoardNum = PCI_PIO) Then
                     szText = szText & "PCI-PIO"
                 End If
 
-                If (BoardNum = 18) Then
+                If (BoardNum = PCI_DIO) Then
                     szText = szText & "PCI-DIO"
                 End If
 
-                If (BoardNum = 19) Then
+                If (BoardNum = PCI_ADC) Then
                     szText = szText & "PCI-ADC"
                 End If
 
-                If (BoardNum = 20) Then
+                If (BoardNum = PCI_WDT) Then
                     szText = szText & "PCI-WDT"
                 End If
 
-                If (BoardNum = 21) Then
+                If (BoardNum = PCI_RLY) Then
                     szText = szText & "PCI-RLY"
                 End If
 
@@ -152,7 +152,7 @@ Friend Class BoardNum
 
             CurBoard = CurBoard + 1
 
-        Loop Until nStatus = 402
+        Loop Until nStatus = BCTERR_PCI_BOARD_NOT_FOUND
     End Sub
 
     ' When the form is loaded, append the version number to the

@@ -71,7 +71,7 @@ Partial Friend Class Diocount
 		
 		'We need to fill in the id structure with the ID of the board we're
 		'checking.
-		nStatus = BCTGetBoardId(pPciDioBoardId, 18, 0)
+		nStatus = BCTGetBoardId(pPciDioBoardId, PCI_DIO, 0)
 		If nStatus <> 0 Then
 			BCTErr2Txt((nStatus), szErrorText)
 			OutputMessage("BCTGetBoardId returned: " & szErrorText)

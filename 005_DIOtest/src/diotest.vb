@@ -67,7 +67,7 @@ Friend Class diotest
 
 
         OutputMessage("Setting up the board ID structure")
-		nStatus = BCTGetBoardId(pPciDioBoardId, 18, 0)
+		nStatus = BCTGetBoardId(pPciDioBoardId, PCI_DIO, 0)
 		If (nStatus) Then
 			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTGetBoardId returned: " & szErrorText)

@@ -126,7 +126,7 @@ Partial Friend Class adctest
 
         OutputMessage("Setting up the board ID structure")
         ' The board ID must be set up before BCTInit8255Modes and BCTOpen, which both take it.
-        nStatus = Header.BCTGetBoardId(pPciAdcBoardId, 19, 0)
+        nStatus = Header.BCTGetBoardId(pPciAdcBoardId, Header.PCI_ADC, 0)
         If nStatus Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTGetBoardId returned: " & szErrorText)

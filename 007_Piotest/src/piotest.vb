@@ -118,7 +118,7 @@ Friend Class piotest
 		OutputMessage("Setting up the board ID structure")
 		' Opening the ports and setting the port modes both need this board ID, so it must be
 		' filled first.
-		nStatus = BCTGetBoardId(pPciPioBoardId, 17, nPciPio0PortA)
+		nStatus = BCTGetBoardId(pPciPioBoardId, PCI_PIO, nPciPio0PortA)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTGetBoardId returned: " & szErrorText)

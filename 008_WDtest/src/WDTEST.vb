@@ -157,7 +157,7 @@ Friend Class wdtest
             OutputMessage("BCTInitHandle returned: " & szErrorText)
         End If
         OutputMessage("Setting up the board ID structure")
-        nStatus = BCTGetBoardId(pPciWdtBoardId, 20, 0)
+        nStatus = BCTGetBoardId(pPciWdtBoardId, PCI_WDT, 0)
         If nStatus <> 0 Then
             BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTGetBoardId returned: " & szErrorText)
