@@ -100,14 +100,14 @@ Friend Class rlytest
 		End If
 		
 		OutputMessage("Opening the input handle")
-		nStatus = BCTOpen(nPciRLYinHandle, pPciRLYBoardId, 6, 0, 2)
+		nStatus = BCTOpen(nPciRLYinHandle, pPciRLYBoardId, BCT_RLY, 0, BCT_RLY_OPTO_IN)
 		If nStatus <> 0 Then
 			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
 		
 		OutputMessage("Opening the output handle")
-		nStatus = BCTOpen(nPciRLYoutHandle, pPciRLYBoardId, 6, 0, 0)
+		nStatus = BCTOpen(nPciRLYoutHandle, pPciRLYBoardId, BCT_RLY, 0, BCT_RLY_RLY_OUT)
 		If nStatus <> 0 Then
 			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)

@@ -80,7 +80,7 @@ Partial Friend Class Diocount
 		OutputMessage("Opening the handle")
 		
 		'Open a connection to the specified board
-		nStatus = BCTOpen(nPciDioHandle, pPciDioBoardId, 1, 0, 0)
+		nStatus = BCTOpen(nPciDioHandle, pPciDioBoardId, BCT_8254, 0, BCT_CLK_0)
 		If nStatus <> 0 Then
 			BCTErr2Txt((nStatus), szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
@@ -143,7 +143,7 @@ Partial Friend Class Diocount
 		OutputMessage("About to program the counter")
 		
 		'We need to set the counter/timer to count.
-		nStatus = BCTProgramCounter(nPciDioHandle, 2)
+		nStatus = BCTProgramCounter(nPciDioHandle, BCT_EXTERN_COUNTER_INPUT1)
 		'If it returns "Still Busy" then wait until it's no longer.
 		If nStatus = BCT_IO_PENDING Then
 			nStatus = BCTWait(nPciDioHandle, INFINITE)

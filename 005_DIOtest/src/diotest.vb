@@ -83,7 +83,7 @@ Friend Class diotest
 
 		'open the first PCI-DIO card we find (series 0, i = 0)
 
-        nStatus = BCTOpen(nPciDioHandle, pPciDioBoardId, 2, 0, 2)
+        nStatus = BCTOpen(nPciDioHandle, pPciDioBoardId, BCT_ISODIG, 0, ISO_DIG_ALL16)
 		If (nStatus) Then
 			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)

@@ -70,13 +70,13 @@ Partial Friend Class adctest
 
 		' The analogue input handle is opened here and closed at the end of every click; the close
 		' runs even if this open fails.
-		nStatus = Header.BCTOpen(nPciAdcAnalInHandle, pPciAdcBoardId, 3, 0, 0)
+		nStatus = Header.BCTOpen(nPciAdcAnalInHandle, pPciAdcBoardId, Header.BCT_AIN, 0, Header.BCT_CHAN_0)
 		' Any nonzero status is a failure; it is logged and the steps after it still run.
 		If nStatus Then
 			Header.BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
-		nStatus = Header.BCTAutoCalAin(nPciAdcAnalInHandle, &H0, nMZero, nMFSD)
+		nStatus = Header.BCTAutoCalAin(nPciAdcAnalInHandle, Header.PCIADC_AIN_GAIN_1, nMZero, nMFSD)
 		' BCT_IO_PENDING is not an error here; it is followed by BCTWait on the same handle, whose
 		' result replaces nStatus.
 		If nStatus = Header.BCT_IO_PENDING Then
@@ -134,9 +134,9 @@ Partial Friend Class adctest
 
         OutputMessage("Setting the PCI-ADC 8255 port directions")
         nStatus = Header.BCTInit8255Modes(pPciAdcBoardId, _
-            0, 0, _
-            1, 0, _
-            7)
+            0, Header.MODE_0, _
+            Header.OUTPUT8, Header.INPUT8, _
+            Header.OUTIN)
 
         If nStatus Then
             Header.BCTErr2Txt(nStatus, szErrorText)
@@ -145,19 +145,19 @@ Partial Friend Class adctest
 
         OutputMessage("Opening the handles")
         ' The last BCTOpen argument differs per handle: 0 for port A, 1 for B and 2 for C.
-        nStatus = Header.BCTOpen(nPciAdcPortAHandle, pPciAdcBoardId, 0, 0, 0)
+        nStatus = Header.BCTOpen(nPciAdcPortAHandle, pPciAdcBoardId, Header.BCT_8255, 0, Header.BCT_PORT_A)
         If nStatus Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTOpen returned: " & szErrorText)
         End If
 
-        nStatus = Header.BCTOpen(nPciAdcPortBHandle, pPciAdcBoardId, 0, 0, 1)
+        nStatus = Header.BCTOpen(nPciAdcPortBHandle, pPciAdcBoardId, Header.BCT_8255, 0, Header.BCT_PORT_B)
         If nStatus Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTOpen returned: " & szErrorText)
         End If
 
-        nStatus = Header.BCTOpen(nPciAdcPortCHandle, pPciAdcBoardId, 0, 0, 2)
+        nStatus = Header.BCTOpen(nPciAdcPortCHandle, pPciAdcBoardId, Header.BCT_8255, 0, Header.BCT_PORT_C)
         If nStatus Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTOpen returned: " & szErrorText)
@@ -193,13 +193,14 @@ Partial Friend Class adctest
 			Header.BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTAcquireAPacer returned: " & szErrorText)
 		End If
-		nStatus = Header.BCTOpen(nPciAdcAnalInHandle, pPciAdcBoardId, 3, 0, 0)
+		nStatus = Header.BCTOpen(nPciAdcAnalInHandle, pPciAdcBoardId, Header.BCT_AIN, 0, Header.BCT_CHAN_0)
 		If nStatus Then
 			Header.BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
 		' The 500 here must match the 1000-byte buffer and the loop bound of 998 below.
-		nStatus = Header.BCTReadBlockAin(pPciAdcBoardId, nPciAdcAnalInHandle, &H0, &H0, &H0, pBuffer, 500, 10000)
+		nStatus = Header.BCTReadBlockAin(pPciAdcBoardId, nPciAdcAnalInHandle, Header.BCT_CHAN_0, _
+			Header.PCIADC_AIN_GAIN_1, Header.PCIADC_AIN_MODE_SINGLE, pBuffer, 500, 10000)
 		If nStatus = Header.BCT_IO_PENDING Then
 			nStatus = Header.BCTWait(nPciAdcAnalInHandle, Header.INFINITE)
 		End If
@@ -328,12 +329,14 @@ Partial Friend Class adctest
         szErrorText = Space(120)
 
         ' The analogue output modes are set again on every click, before the handle is opened.
-        nStatus = Header.BCTInitAOutModes(pPciAdcBoardId, 0, 1, 1, 1, 1)
+        nStatus = Header.BCTInitAOutModes(pPciAdcBoardId, 0, _
+            Header.BCT_AOUT_VOLTAGE, Header.BCT_AOUT_VOLTAGE, _
+            Header.BCT_AOUT_VOLTAGE, Header.BCT_AOUT_VOLTAGE)
         If nStatus Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTInitAOutModes returned: " & szErrorText)
         End If
-        nStatus = Header.BCTOpen(nPciAdcAnalOutHandle, pPciAdcBoardId, 4, 0, 0)
+        nStatus = Header.BCTOpen(nPciAdcAnalOutHandle, pPciAdcBoardId, Header.BCT_AOUT, 0, 0)
         If nStatus Then
             Header.BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTOpen returned: " & szErrorText)

@@ -127,12 +127,12 @@ Friend Class piotest
 		
 		' Set the configuration
 		OutputMessage("Setting the PCI-PIO port directions")
-		nStatus = BCTInit8255Modes(pPciPioBoardId, nPciPio0PortA, 0, 1, 0, 4)
+		nStatus = BCTInit8255Modes(pPciPioBoardId, nPciPio0PortA, MODE_0, OUTPUT8, INPUT8, ININ)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTInit8255Modes returned: " & szErrorText)
 		End If
-		nStatus = BCTInit8255Modes(pPciPioBoardId, nPciPio1PortA, 0, 1, 3, 3)
+		nStatus = BCTInit8255Modes(pPciPioBoardId, nPciPio1PortA, MODE_0, OUTPUT8, NOCARE, NOCARE)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTInit8255Modes returned: " & szErrorText)
@@ -140,22 +140,22 @@ Friend Class piotest
 		'+-------------------------------------------------------------------+
 		' Open PCI-PIO port 0->2
 		OutputMessage("Opening the handles")
-		nStatus = BCTOpen(nPciPio0PortAHandle, pPciPioBoardId, 0, nPciPio0PortA, 0)
+		nStatus = BCTOpen(nPciPio0PortAHandle, pPciPioBoardId, BCT_8255, nPciPio0PortA, BCT_PORT_A)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
-		nStatus = BCTOpen(nPciPio0PortBHandle, pPciPioBoardId, 0, nPciPio0PortA, 1)
+		nStatus = BCTOpen(nPciPio0PortBHandle, pPciPioBoardId, BCT_8255, nPciPio0PortA, BCT_PORT_B)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
-		nStatus = BCTOpen(nPciPio1PortAHandle, pPciPioBoardId, 0, nPciPio1PortA, 0)
+		nStatus = BCTOpen(nPciPio1PortAHandle, pPciPioBoardId, BCT_8255, nPciPio1PortA, BCT_PORT_A)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
-		nStatus = BCTOpen(nPciPio0PortCHandle, pPciPioBoardId, 0, nPciPio0PortA, 2)
+		nStatus = BCTOpen(nPciPio0PortCHandle, pPciPioBoardId, BCT_8255, nPciPio0PortA, BCT_PORT_C)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
@@ -261,7 +261,7 @@ Friend Class piotest
 		OutputMessage("About to call BCTAddPacerBlockIo")
 		' The count of 256 matches pPioBuffer.Length set in Load and fits in the 16384-byte array.
 		' On failure the pacer is stopped, but the start below still runs.
-		nStatus = BCTAddPacerBlockIo(nPciPio1PortAHandle, pPciPioBoardId, 6, pPioBuffer, pPioBuffer, 256, 0)
+		nStatus = BCTAddPacerBlockIo(nPciPio1PortAHandle, pPciPioBoardId, BLOCK_REPEATED_WRITE, pPioBuffer, pPioBuffer, 256, 0)
 		If nStatus <> 0 And nStatus <> BCT_IO_PENDING Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTAddPacerBlockIo returned: " & szErrorText)

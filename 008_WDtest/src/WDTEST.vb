@@ -62,7 +62,7 @@ Friend Class wdtest
     Private Sub DisableWDT_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DisableWDT.Click
         szErrorText = Space(120)
         OutputMessage("About to disable the WDT using BCTWatchdog")
-        nStatus = BCTWatchdog(nPciWdtHandle, 0, 0)
+        nStatus = BCTWatchdog(nPciWdtHandle, BCT_WD_WRITE_TIMEOUT, 0)
         If nStatus = BCT_IO_PENDING Then
             nStatus = BCTWait(nPciWdtHandle, INFINITE)
         End If
@@ -121,7 +121,7 @@ Friend Class wdtest
             OutputMessage("BCTSetWdt returned: " & szErrorText)
         End If
 
-        nStatus = BCTWatchdog(nPciWdtHandle, 2, 8)
+        nStatus = BCTWatchdog(nPciWdtHandle, BCT_WD_WRITE_ENABLE_MASK, 8)
         If nStatus = BCT_IO_PENDING Then
             nStatus = BCTWait(nPciWdtHandle, INFINITE)
         End If
@@ -130,7 +130,7 @@ Friend Class wdtest
             OutputMessage("BCTWatchdog returned: " & szErrorText)
         End If
         ' The period must round into 0 to 255, or CByte throws.
-        nStatus = BCTWatchdog(nPciWdtHandle, 0, CByte(Val(RefreshRate.Text)))
+        nStatus = BCTWatchdog(nPciWdtHandle, BCT_WD_WRITE_TIMEOUT, CByte(Val(RefreshRate.Text)))
         If nStatus = BCT_IO_PENDING Then
             nStatus = BCTWait(nPciWdtHandle, INFINITE)
         End If
@@ -163,7 +163,7 @@ Friend Class wdtest
             OutputMessage("BCTGetBoardId returned: " & szErrorText)
         End If
         OutputMessage("Opening the handle")
-        nStatus = BCTOpen(nPciWdtHandle, pPciWdtBoardId, 5, 0, 0)
+        nStatus = BCTOpen(nPciWdtHandle, pPciWdtBoardId, BCT_WDT, 0, 0)
         If nStatus <> 0 Then
             BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTOpen returned: " & szErrorText)
@@ -198,7 +198,7 @@ Friend Class wdtest
 
     Private Sub ResetWDT_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ResetWDT.Tick
         szErrorText = Space(120)
-        nStatus = BCTWatchdog(nPciWdtHandle, 1, CByte(Val(RefreshRate.Text)))
+        nStatus = BCTWatchdog(nPciWdtHandle, BCT_WD_REFRESH_TIMEOUT, CByte(Val(RefreshRate.Text)))
         If nStatus = BCT_IO_PENDING Then
             nStatus = BCTWait(nPciWdtHandle, INFINITE)
         End If
