@@ -118,7 +118,7 @@ Friend Class rlytest
 	Private Sub rlytest_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 		
 		'Close handles and release ID structure on close
-		nStatus = BCTWritePort16(nPciRLYoutHandle, System.UInt16.Parse(CStr(0)))
+		nStatus = BCTWritePort16(nPciRLYoutHandle, 0)
 		nStatus = BCTClose(nPciRLYinHandle)
 		nStatus = BCTClose(nPciRLYoutHandle)
 		nStatus = BCTReleaseBoardId(pPciRLYBoardId)
@@ -158,7 +158,7 @@ Friend Class rlytest
 		' OutVal holds at most two hex digits, so a hex value always fits a byte. For example, "A5"
 		' becomes &HA5 = 165. Empty or non-hex text is reported, and nothing is written.
 		Try
-			bOutVal = CByte(System.UInt16.Parse(CStr(Int("&H" & OutVal.Text))))
+			bOutVal = CByte("&H" & OutVal.Text)
 		Catch
 			OutputMessage("Output value is not hex: " & OutVal.Text)
 			Exit Sub

@@ -63,7 +63,7 @@ Partial Friend Class Diocount
 		nStatus = BCTInitHandle(nPciDioHandle)
 		' Failures here and below are only logged, and the next steps still run.
 		If nStatus <> 0 Then
-			BCTErr2Txt((nStatus), szErrorText)
+			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTInitHandle returned: " & szErrorText)
 		End If
 		
@@ -73,7 +73,7 @@ Partial Friend Class Diocount
 		'checking.
 		nStatus = BCTGetBoardId(pPciDioBoardId, PCI_DIO, 0)
 		If nStatus <> 0 Then
-			BCTErr2Txt((nStatus), szErrorText)
+			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTGetBoardId returned: " & szErrorText)
 		End If
 		
@@ -82,7 +82,7 @@ Partial Friend Class Diocount
 		'Open a connection to the specified board
 		nStatus = BCTOpen(nPciDioHandle, pPciDioBoardId, BCT_8254, 0, BCT_CLK_0)
 		If nStatus <> 0 Then
-			BCTErr2Txt((nStatus), szErrorText)
+			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
 	End Sub
@@ -123,7 +123,7 @@ Partial Friend Class Diocount
 		
 		'Check for errors
 		If Not (nStatus = 0) And Not (nStatus = BCT_IO_PENDING) Then
-			BCTErr2Txt((nStatus), szErrorText)
+			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTReadPort16 returned: " & szErrorText)
 		Else 
 			' Hex of a Short prints its 16-bit pattern without leading zeros, so a raw value of -1
@@ -151,7 +151,7 @@ Partial Friend Class Diocount
 		
 		'If it returns a problem code then display the error.
 		If Not (nStatus = 0) And Not (nStatus = BCT_IO_PENDING) Then
-			BCTErr2Txt((nStatus), szErrorText)
+			BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTProgramCounter returned: " & szErrorText)
 		End If
 		

@@ -93,7 +93,7 @@ Friend Class diotest
 
 	Private Sub diotest_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 		' The outputs must be cleared before BCTClose, while the handle is still open.
-		nStatus = BCTWritePort16(nPciDioHandle, UShort.Parse(CStr(0)))
+		nStatus = BCTWritePort16(nPciDioHandle, 0)
 
         nStatus = BCTClose(nPciDioHandle)
         nStatus = BCTReleaseBoardId(pPciDioBoardId)
@@ -133,7 +133,7 @@ Friend Class diotest
         ' The "&H" prefix makes OutVal's text read as hex, so "1A" writes 26. Text that is empty,
         ' not hex or above FFFF is reported, and nothing is written.
         Try
-            nOutVal = UShort.Parse(CStr(Int("&H" & OutVal.Text)))
+            nOutVal = CUShort("&H" & OutVal.Text)
         Catch
             OutputMessage("Output value is not 16-bit hex: " & OutVal.Text)
             Exit Sub

@@ -347,9 +347,8 @@ Partial Friend Class adctest
         ' 4094.
         nVoltsValue = Int(204.75 * nVoltsValue)
 
-        ' The value goes through text and UInt16.Parse, so it must not be negative or Parse
-        ' throws.
-        nStatus = Header.BCTWritePort16(nPciAdcAnalOutHandle, UInt16.Parse(nVoltsValue))
+        ' The value must not be negative, or CUShort throws.
+        nStatus = Header.BCTWritePort16(nPciAdcAnalOutHandle, CUShort(nVoltsValue))
         If nStatus = Header.BCT_IO_PENDING Then
             nStatus = Header.BCTWait(nPciAdcAnalOutHandle, Header.INFINITE)
         End If

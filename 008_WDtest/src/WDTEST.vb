@@ -89,15 +89,15 @@ Friend Class wdtest
         setdata.IN2_High_12V = CByte(Val(Lim12V.Text) / 0.064)
         setdata.IN2_Low_12V = 0
         ' Inputs with no limit box get the byte maximum. Every low limit is 0.
-        setdata.IN3_High = CByte(255)
+        setdata.IN3_High = 255
         setdata.IN3_Low = 0
-        setdata.IN4_High = CByte(255)
+        setdata.IN4_High = 255
         setdata.IN4_Low = 0
         ' The -12V limit is entered as a positive magnitude: 12.0 / 0.064 = 187.5, which CByte
         ' rounds to 188.
         setdata.IN5_High_Minus12V = CByte(Val(LimNeg12V.Text) / 0.064)
         setdata.IN5_Low_Minus12V = 0
-        setdata.IN6_High = CByte(255)
+        setdata.IN6_High = 255
         setdata.IN6_Low = 0
         ' Temperature is written unscaled. CByte of non-numeric text throws, where Val would give
         ' 0.
