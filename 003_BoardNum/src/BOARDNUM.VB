@@ -60,7 +60,7 @@ Friend Class BoardNum
     'It then prints the board name and index number.
     '
     Private Sub GetBoardNum_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GetBoardNum.Click
-        Dim BoardNum As Short
+        Dim BoardType As Short
         Dim brdIndex As Short
 
 
@@ -68,30 +68,30 @@ Friend Class BoardNum
         szText = Space(120)
 
         OutputMessage("About to call BCTFindBoardNo to get board number")
-        nStatus = BCTFindBoardNo(Val("&H" & SerNum.Text), BoardNum, brdIndex)
+        nStatus = BCTFindBoardNo(Val("&H" & SerNum.Text), BoardType, brdIndex)
 
         If (nStatus <> 0) Then
             BCTErr2Txt(nStatus, szErrorText)
             OutputMessage("BCTFindBoardNo returned: " & szErrorText)
             BoardIndex.Text = ""
         Else
-            If (BoardNum = PCI_PIO) Then
+            If (BoardType = PCI_PIO) Then
                 szText = "PCI-PIO"
             End If
 
-            If (BoardNum = PCI_DIO) Then
+            If (BoardType = PCI_DIO) Then
                 szText = "PCI-DIO"
             End If
 
-            If (BoardNum = PCI_ADC) Then
+            If (BoardType = PCI_ADC) Then
                 szText = "PCI-ADC"
             End If
 
-            If (BoardNum = PCI_WDT) Then
+            If (BoardType = PCI_WDT) Then
                 szText = "PCI-WDT"
             End If
 
-            If (BoardNum = PCI_RLY) Then
+            If (BoardType = PCI_RLY) Then
                 szText = "PCI-RLY"
             End If
 
@@ -107,7 +107,7 @@ Friend Class BoardNum
     'until BCTEnumerateBoards returns the end-of-list error
     '
     Private Sub ListBoards_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListBoards.Click
-        Dim BoardNum As Short
+        Dim BoardType As Short
         Dim brdIndex As Short
         Dim SerNo As Integer
         Dim CurBoard As Short
@@ -123,26 +123,26 @@ Friend Class BoardNum
         ' we'll just search through all board numbers until BCTEnumerateBoards
         ' returns the end-of-list error
         Do
-            nStatus = BCTEnumerateBoards(CurBoard, BoardNum, brdIndex, SerNo)
+            nStatus = BCTEnumerateBoards(CurBoard, BoardType, brdIndex, SerNo)
             If nStatus = 0 Then
                 szText = "Board " & Str(CurBoard) & " "
-                If (BoardNum = PCI_PIO) Then
+                If (BoardType = PCI_PIO) Then
                     szText = szText & "PCI-PIO"
                 End If
 
-                If (BoardNum = PCI_DIO) Then
+                If (BoardType = PCI_DIO) Then
                     szText = szText & "PCI-DIO"
                 End If
 
-                If (BoardNum = PCI_ADC) Then
+                If (BoardType = PCI_ADC) Then
                     szText = szText & "PCI-ADC"
                 End If
 
-                If (BoardNum = PCI_WDT) Then
+                If (BoardType = PCI_WDT) Then
                     szText = szText & "PCI-WDT"
                 End If
 
-                If (BoardNum = PCI_RLY) Then
+                If (BoardType = PCI_RLY) Then
                     szText = szText & "PCI-RLY"
                 End If
 
