@@ -77,8 +77,8 @@ Friend Class piotest
 	End Sub
 	
 	Private Sub piotest_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		Dim nPciPio0PortA As Short ' PIO 0 number
-		Dim nPciPio1PortA As Short ' PIO 1 number
+		Dim nPciPio0 As Short ' PIO 0 number
+		Dim nPciPio1 As Short ' PIO 1 number
 		Dim nCtr As Short ' Temp variables
 		
 		
@@ -86,8 +86,8 @@ Friend Class piotest
 		' Initialise Error code text holder
 		szErrorText = Space(120)
 		
-		nPciPio0PortA = 0
-		nPciPio1PortA = 1
+		nPciPio0 = 0
+		nPciPio1 = 1
 		
 		'+-------------------------------------------------------------------+
 		' Initialise the handles for use by the IO tests
@@ -118,7 +118,7 @@ Friend Class piotest
 		OutputMessage("Setting up the board ID structure")
 		' Opening the ports and setting the port modes both need this board ID, so it must be
 		' filled first.
-		nStatus = BCTGetBoardId(pPciPioBoardId, PCI_PIO, nPciPio0PortA)
+		nStatus = BCTGetBoardId(pPciPioBoardId, PCI_PIO, nPciPio0)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTGetBoardId returned: " & szErrorText)
@@ -127,12 +127,12 @@ Friend Class piotest
 		
 		' Set the configuration
 		OutputMessage("Setting the PCI-PIO port directions")
-		nStatus = BCTInit8255Modes(pPciPioBoardId, nPciPio0PortA, MODE_0, OUTPUT8, INPUT8, ININ)
+		nStatus = BCTInit8255Modes(pPciPioBoardId, nPciPio0, MODE_0, OUTPUT8, INPUT8, ININ)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTInit8255Modes returned: " & szErrorText)
 		End If
-		nStatus = BCTInit8255Modes(pPciPioBoardId, nPciPio1PortA, MODE_0, OUTPUT8, NOCARE, NOCARE)
+		nStatus = BCTInit8255Modes(pPciPioBoardId, nPciPio1, MODE_0, OUTPUT8, NOCARE, NOCARE)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTInit8255Modes returned: " & szErrorText)
@@ -140,22 +140,22 @@ Friend Class piotest
 		'+-------------------------------------------------------------------+
 		' Open PCI-PIO port 0->2
 		OutputMessage("Opening the handles")
-		nStatus = BCTOpen(nPciPio0PortAHandle, pPciPioBoardId, BCT_8255, nPciPio0PortA, BCT_PORT_A)
+		nStatus = BCTOpen(nPciPio0PortAHandle, pPciPioBoardId, BCT_8255, nPciPio0, BCT_PORT_A)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
-		nStatus = BCTOpen(nPciPio0PortBHandle, pPciPioBoardId, BCT_8255, nPciPio0PortA, BCT_PORT_B)
+		nStatus = BCTOpen(nPciPio0PortBHandle, pPciPioBoardId, BCT_8255, nPciPio0, BCT_PORT_B)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
-		nStatus = BCTOpen(nPciPio1PortAHandle, pPciPioBoardId, BCT_8255, nPciPio1PortA, BCT_PORT_A)
+		nStatus = BCTOpen(nPciPio1PortAHandle, pPciPioBoardId, BCT_8255, nPciPio1, BCT_PORT_A)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
 		End If
-		nStatus = BCTOpen(nPciPio0PortCHandle, pPciPioBoardId, BCT_8255, nPciPio0PortA, BCT_PORT_C)
+		nStatus = BCTOpen(nPciPio0PortCHandle, pPciPioBoardId, BCT_8255, nPciPio0, BCT_PORT_C)
 		If nStatus Then
 			Call BCTErr2Txt(nStatus, szErrorText)
 			OutputMessage("BCTOpen returned: " & szErrorText)
